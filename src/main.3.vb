@@ -1,0 +1,539 @@
+Imports System.IO
+Imports System.IO.Ports
+Imports System.Runtime.InteropServices
+
+Partial Public Class main
+    Inherits System.Windows.Forms.Form
+
+    'When enabled, the operation timing is shown in the Debug window.
+
+    'Buffer for storing command (to be sent to the connected device)
+
+    'Analog channel scanning state
+    ' analog_mode: 0 = Digital mode, 1 = Analog mode
+
+
+    Public Sub dataUpdate(ByVal Buffer As String)
+        Dim i As Short
+        Dim BufStart As Integer = 1
+        Dim BufEnd As Short = Len(Buffer)
+
+        For i = BufStart To BufEnd
+            'Convert 1 byte to ASCII
+            c = Asc(Mid$(Buffer, i, 1))
+
+            'Checks data range (only read data between 0 and 126, exclusive)
+            If c > 0 And c < 126 Then
+
+                'Start of a data packet resets the buffer.
+                If Chr(c) = "<" Then buf_cnt = 0
+
+                'End of a data packet.
+                If Chr(c) = ">" Then rx_set = 1
+
+                'Loads the data into buffer if there is any data available.
+                If buf_cnt < 20 Then
+                    rxBuf(buf_cnt) = c
+                    buf_cnt = buf_cnt + 1
+                End If
+            End If
+        Next i
+
+        'Model report (connection check)
+        If rx_set = 1 Then
+            rx_set = 0
+            ' The model name is taken from the five characters at positions 5-9. Receiving it
+            ' enables the timers and the pin controls.
+            If Chr(rxBuf(1)) = "Z" And Chr(rxBuf(2)) = "M" And Chr(rxBuf(3)) = "D" Then
+                model = Chr(rxBuf(5)) & Chr(rxBuf(6)) & Chr(rxBuf(7)) & Chr(rxBuf(8)) & Chr(rxBuf(9))
+                lblModel.Text = model
+                Timer1.Enabled = True
+                Timer3.Enabled = True
+                gbPort.Enabled = True
+                gbModel.Enabled = True
+                SetControlArray() 'Add new pin name into the control
+            End If
+
+            'Digital port status report
+            If Chr(rxBuf(1)) = "D" And Chr(rxBuf(2)) = "P" Then
+                ' Pin k of a port is the character at position 4 + k. A5 is at 9, C6 and C7 are at
+                ' 10 and 11, and B0, B1, B2 map to indices 6, 7, 5. Only an "A" or "R" report sets
+                ' DPAset. "R" fills indices 0-3 only.
+                Select Case Chr(rxBuf(3))
+                    Case "A"c
+                        pinStatus(0) = Chr(rxBuf(4))
+                        pinStatus(1) = Chr(rxBuf(5))
+                        pinStatus(2) = Chr(rxBuf(6))
+                        pinStatus(3) = Chr(rxBuf(7))
+                        pinStatus(4) = Chr(rxBuf(9))
+                        DPAset = 1
+                    Case "B"c
+                        pinStatus(6) = Chr(rxBuf(4))
+                        pinStatus(7) = Chr(rxBuf(5))
+                        pinStatus(5) = Chr(rxBuf(6))
+                    Case "C"c
+                        pinStatus(8) = Chr(rxBuf(4))
+                        pinStatus(9) = Chr(rxBuf(5))
+                        pinStatus(10) = Chr(rxBuf(6))
+                        pinStatus(11) = Chr(rxBuf(10))
+                        pinStatus(12) = Chr(rxBuf(11))
+                    Case "R"c
+                        pinStatus(0) = Chr(rxBuf(4))
+                        pinStatus(1) = Chr(rxBuf(5))
+                        pinStatus(2) = Chr(rxBuf(6))
+                        pinStatus(3) = Chr(rxBuf(7))
+                        DPAset = 1
+                End Select
+            End If
+
+            'Analog data
+            Dim value As Short
+            ' An analog reply has "A" first and "r" fourth. Clearing analogWait lets the scan
+            ' cycle below move on, so a missing reply stalls the cycle.
+            If Chr(rxBuf(1)) = "A" And Chr(rxBuf(4)) = "r" Then
+                analogWait = 0
+                If Chr(rxBuf(2)) = "A" Or Chr(rxBuf(2)) = "R" Then
+                    'Obtain pin number (ASCII digit minus 48)
+                    i = rxBuf(3) - 48
+
+                    'Pin 5 is stored at index 4 (there is no analog Pin 4)
+                    If i = 5 Then i = 4
+
+                    'Obtain the Voltage Information (Value should be between 0000 - 1024)
+                    value = (Chr(rxBuf(8)) & Chr(rxBuf(9)) & Chr(rxBuf(10)) & Chr(rxBuf(11)))
+
+                    'Update the corresponding pin
+                    cmdPinStatus(i).Text = Format((value * 5) / 1024, "0.00") & "V"
+
+                    'Update graph buffer
+                    Select Case i
+                        Case 0
+                            ' Stored inverted so 1024 means 0 V, the same level empty_buffer fills
+                            ' with. For example, a reading of 1000 is stored as 24.
+                            sg1Buf(101) = 1024 - value
+                            ' These two copies shift the buffer left by one through pnt: elements
+                            ' 1..110 become 0..109, so the sample written at 101 ends up at 100.
+                            ' pnt must hold at least 111 shorts (222 bytes), and each sg buffer at
+                            ' least 111 elements.
+                            Marshal.Copy(sg1Buf, 1, pnt, 110)
+                            Marshal.Copy(pnt, sg1Buf, 0, 111)
+                        Case 1
+                            sg2Buf(101) = 1024 - value
+                            Marshal.Copy(sg2Buf, 1, pnt, 110)
+                            Marshal.Copy(pnt, sg2Buf, 0, 111)
+                        Case 2
+                            sg3Buf(101) = 1024 - value
+                            Marshal.Copy(sg3Buf, 1, pnt, 110)
+                            Marshal.Copy(pnt, sg3Buf, 0, 111)
+                        Case 3
+                            sg4Buf(101) = 1024 - value
+                            Marshal.Copy(sg4Buf, 1, pnt, 110)
+                            Marshal.Copy(pnt, sg4Buf, 0, 111)
+                        Case 4
+                            sg5Buf(101) = 1024 - value
+                            Marshal.Copy(sg5Buf, 1, pnt, 110)
+                            Marshal.Copy(pnt, sg5Buf, 0, 111)
+                    End Select
+                End If
+            End If
+
+            'Update graph buffer
+            If Chr(rxBuf(2)) = "B" Then
+                value = (Chr(rxBuf(8)) & Chr(rxBuf(9)) & Chr(rxBuf(10)) & Chr(rxBuf(11)))
+                cmdPinStatus(5).Text = Format((value * 5) / 1024, "0.00") & "V"
+                sg6Buf(101) = 1024 - value
+                Marshal.Copy(sg6Buf, 1, pnt, 110)
+                Marshal.Copy(pnt, sg6Buf, 0, 111)
+            End If
+
+        End If
+
+        'Update Digital Status
+        If DPAset = 1 And analogWait = 0 Then
+            If analog_mode = 0 Then
+                'Digital mode
+                If tx_step < 4 Then
+                    transmit_step()
+                Else
+                    If tx_step < 99 Then
+                        tx_step = 0
+                        DPAset = 0
+                        pin_update()
+                    End If
+                End If
+            Else
+                'Analog mode
+                If tx_step < 10 Then
+                    transmit_step()
+                Else
+                    If tx_step < 99 Then
+                        tx_step = 0
+                        DPAset = 0
+                        pin_update()
+
+                        ' Plotting, logging and timing happen only when timer1_set is 2, and once
+                        ' per completed analog cycle.
+                        If timer1_set = 2 Then
+                            If cmdRun.Text = "RUN" Then
+                                plot_graph()
+                            End If
+
+                            If EnableSaveFile = True Then
+                                StoreDataIntoFile()
+                            End If
+
+                            If debugMode = True Then
+                                stop_time = Now
+                                elapsed_time = stop_time.Subtract(start_time)
+                                My.Forms.Debug.b(0) = elapsed_time.TotalSeconds.ToString("0.000000")
+                                If My.Forms.Debug.b(1) < elapsed_time.TotalSeconds.ToString("0.000000") Then My.Forms.Debug.b(1) = elapsed_time.TotalSeconds.ToString("0.000000")
+                            End If
+                            timer1_set = 0
+                        End If
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    'Update the current capture status of the pins inside the "pinStatus" buffer.
+    Private Sub pin_update()
+        ' Only Input pins are repainted. A status other than "1" or "0" leaves the button as it
+        ' was.
+        tx_step = 0
+        For i As Short = 0 To 12
+            If cmdPinType(i).Text = "Input" Then
+                If pinStatus(i) = "1" Then
+                    cmdPinStatus(i).Text = "High"
+                    cmdPinStatus(i).BackColor = Color.Red
+                ElseIf pinStatus(i) = "0" Then
+                    cmdPinStatus(i).Text = "Low"
+                    cmdPinStatus(i).BackColor = Color.Lime
+                End If
+            End If
+        Next
+    End Sub
+
+    Private Sub StoreDataIntoFile()
+        ' One line per call: the TimeNow text followed by each selected pin value and a tab. High
+        ' becomes 1 and Low becomes 0, and a voltage such as "2.50V" is written as "2.50".
+        Dim logString As String = TimeNow
+        Dim innerData As String
+        Dim myFile As System.IO.StreamWriter
+
+        For i As Integer = 0 To 12
+            If RecordInputSelected(i) = True Then
+
+                If PinValue(i).Text = "High" Then
+                    innerData = "1"
+                ElseIf PinValue(i).Text = "Low" Then
+                    innerData = "0"
+                Else
+                    innerData = PinValue(i).Text.Replace("V", "")
+                End If
+                logString = logString & innerData & vbTab
+            End If
+        Next
+
+        logString = logString & vbCrLf
+
+        ' The file is opened in append mode and closed for every line.
+        myFile = New System.IO.StreamWriter(SaveFilename, True)
+        myFile.Write(logString)
+        myFile.Close()
+
+        DataLength += 1
+
+        ' After 10000 lines, a new file named with the current time is created and starts with
+        ' FileHeader.
+        If DataLength = 10000 Then
+            DataLength = 0
+            SaveFilename = My.Application.Info.DirectoryPath & "\" & Format(Now, "yyyyMMdd_HHmmss") & "_DAQRecord.txt"
+            myFile = New System.IO.StreamWriter(SaveFilename, False)
+            myFile.Write(FileHeader)
+            myFile.Close()
+        End If
+
+    End Sub
+
+
+    'Toggle Pin Type
+    'Function for button "cmdType"
+    Private Sub cmdPinType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTypeA5.Click, cmdTypeA3.Click, cmdTypeA2.Click, cmdTypeC7.Click, cmdTypeC6.Click, cmdTypeC2.Click, cmdTypeC1.Click, cmdTypeC0.Click, cmdTypeB2.Click, cmdTypeB1.Click, cmdTypeB0.Click, cmdTypeA0.Click, cmdTypeA1.Click
+        Dim s As String = CType(sender, Button).Name
+        Dim i As Short
+
+        Select Case s
+            Case cmdTypeA0.Name
+                i = 0
+            Case cmdTypeA1.Name
+                i = 1
+            Case cmdTypeA2.Name
+                i = 2
+            Case cmdTypeA3.Name
+                i = 3
+            Case cmdTypeA5.Name
+                i = 4
+            Case cmdTypeB2.Name
+                i = 5
+            Case cmdTypeB0.Name
+                i = 6
+            Case cmdTypeB1.Name
+                i = 7
+            Case cmdTypeC0.Name
+                i = 8
+            Case cmdTypeC1.Name
+                i = 9
+            Case cmdTypeC2.Name
+                i = 10
+            Case cmdTypeC6.Name
+                i = 11
+            Case cmdTypeC7.Name
+                i = 12
+            ' An unmatched sender leaves i at 0.
+            Case Else
+        End Select
+
+
+        ' Indices 0-5 are the analog-capable pins. For them, "Off"/"On" toggles only change the
+        ' label and send nothing.
+        If i < 6 Then
+            If cmdPinType(i).Text = "Input" Then
+                cmdPinType(i).Text = "Output"
+                cmdPinStatus(i).Enabled = True
+                transmit_command("R", pinName(i), "o")
+                ' A pin switched to Output is shown as Low.
+                cmdPinStatus(i).Text = "Low"
+                cmdPinStatus(i).BackColor = Color.Lime
+            ElseIf cmdPinType(i).Text = "Output" Then
+                cmdPinType(i).Text = "Input"
+                ' The status shown for an Input pin is refreshed by the next pin_update.
+                cmdPinStatus(i).Enabled = False
+                transmit_command("R", pinName(i), "i")
+            ElseIf cmdPinType(i).Text = "Off" Then
+                cmdPinType(i).Text = "On"
+            ElseIf cmdPinType(i).Text = "On" Then
+                cmdPinType(i).Text = "Off"
+            End If
+        Else
+            If cmdPinType(i).Text = "Input" Then
+                cmdPinType(i).Text = "Output"
+                cmdPinStatus(i).Enabled = True
+                transmit_command("R", pinName(i), "o")
+                cmdPinStatus(i).Text = "Low"
+                cmdPinStatus(i).BackColor = Color.Lime
+            ElseIf cmdPinType(i).Text = "Output" Then
+                cmdPinType(i).Text = "Input"
+                cmdPinStatus(i).Enabled = False
+                transmit_command("R", pinName(i), "i")
+            End If
+        End If
+
+    End Sub
+
+    'Function for button "cmdStatus"
+    Private Sub cmdPinStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdStatusA0.Click, cmdStatusA1.Click, cmdStatusA2.Click, cmdStatusA5.Click, cmdStatusA3.Click, cmdStatusC7.Click, cmdStatusC6.Click, cmdStatusC2.Click, cmdStatusC1.Click, cmdStatusC0.Click, cmdStatusB2.Click, cmdStatusB1.Click, cmdStatusB0.Click
+        Dim s As String = CType(sender, Button).Name
+        Dim i As Short
+
+        Select Case s
+            Case cmdStatusA0.Name
+                i = 0
+            Case cmdStatusA1.Name
+                i = 1
+            Case cmdStatusA2.Name
+                i = 2
+            Case cmdStatusA3.Name
+                i = 3
+            Case cmdStatusA5.Name
+                i = 4
+            Case cmdStatusB2.Name
+                i = 5
+            Case cmdStatusB0.Name
+                i = 6
+            Case cmdStatusB1.Name
+                i = 7
+            Case cmdStatusC0.Name
+                i = 8
+            Case cmdStatusC1.Name
+                i = 9
+            Case cmdStatusC2.Name
+                i = 10
+            Case cmdStatusC6.Name
+                i = 11
+            Case cmdStatusC7.Name
+                i = 12
+            Case Else
+        End Select
+
+        If cmdPinStatus(i).Text = "Low" Then
+            cmdPinStatus(i).Text = "High"
+            cmdPinStatus(i).BackColor = Color.Red
+            transmit_command("R", pinName(i), "1")
+        Else
+            cmdPinStatus(i).Text = "Low"
+            cmdPinStatus(i).BackColor = Color.Lime
+            transmit_command("R", pinName(i), "0")
+        End If
+
+
+    End Sub
+
+
+    'Queue the command into buffer before transmitted to the data acquisiton module
+    Private Sub transmit_command(ByRef mode As String, ByRef pin As String, ByRef type As String)
+        ' Commands are only queued here. countBuf is the next free slot, and nothing here checks
+        ' it against the buffer size.
+        modeBuf(countBuf) = mode
+        pinBuf(countBuf) = pin
+        typeBuf(countBuf) = type
+
+        countBuf = countBuf + 1
+
+        ' Debug entry 4 records the largest queue length seen.
+        If My.Forms.Debug.b(4) < countBuf And debugMode = True Then
+            My.Forms.Debug.b(4) = countBuf
+        End If
+    End Sub
+
+    Private Sub transmit_command2(ByRef mode As String, ByRef pin As String, ByRef type As String)
+        If SerialPort1.IsOpen = True Then
+            On Error GoTo L0
+            ' Frames the command in parentheses. For example, ("R", "B4", "1") sends "(RB41)".
+            SerialPort1.Write("(" & mode & pin & type & ")")
+            Exit Sub
+        End If
+
+L0:
+        ' A closed port or a write error stops the scan cycle, turns off Timer1 and Timer3, starts
+        ' Timer2, and leaves only port selection usable.
+        tx_step = 9999
+
+        Timer1.Enabled = False
+        Timer2.Enabled = True
+        Timer3.Enabled = False
+
+        cboPort.Enabled = True
+        gbPort.Enabled = False
+        gbGraph.Enabled = False
+        gbModel.Enabled = False
+        gbTimer.Enabled = False
+        gbRecordData.Enabled = False
+
+        cmdConnect.Text = "Connect"
+        MsgBox("Port " & SerialPort1.PortName & " is Disconnected", MsgBoxStyle.Critical, "Error Message:")
+    End Sub
+
+
+    Private Sub cmdGrnLED_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrnLED.Click
+        If cmdGrnLED.Text = "Off" Then
+            cmdGrnLED.Text = "On"
+            ' The green LED is pin B4. The red LED, below, is B5.
+            transmit_command("R", "B4", "1")
+        Else
+            cmdGrnLED.Text = "Off"
+            transmit_command("R", "B4", "0")
+        End If
+
+    End Sub
+
+    Private Sub cmdRedLED_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRedLED.Click
+        If cmdRedLED.Text = "Off" Then
+            cmdRedLED.Text = "On"
+            transmit_command("R", "B5", "1")
+        Else
+            cmdRedLED.Text = "Off"
+            transmit_command("R", "B5", "0")
+        End If
+    End Sub
+
+    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
+        empty_buffer()
+    End Sub
+
+    Private Sub empty_buffer()
+        ' Only elements 0-100, the plotted range, are reset to the 0 V level.
+        For i As Integer = 0 To 100
+            sg1Buf(i) = 1024
+            sg2Buf(i) = 1024
+            sg3Buf(i) = 1024
+            sg4Buf(i) = 1024
+            sg5Buf(i) = 1024
+            sg6Buf(i) = 1024
+        Next
+        plot_graph()
+    End Sub
+
+    Private Sub cmdRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRun.Click
+        If cmdRun.Text = "RUN" Then
+            cmdRun.Text = "STOP"
+        Else
+            cmdRun.Text = "RUN"
+        End If
+
+    End Sub
+
+    Private Sub transmit_step_old()
+        Dim i As Short
+
+        Select Case tx_step
+
+            Case 1
+                analog_channel = 0
+
+                'Transmit Request Digital port A status
+                If model = "iCM12" Then
+                    transmit_command("D", "P", "R")
+                    ' This model reports port A with a single "DPR" request. Adding 3 skips the
+                    ' port B and port C requests.
+                    tx_step = tx_step + 3
+                Else
+                    transmit_command("D", "P", "A")
+                End If
+            Case 2
+                'Transmit Request Digital port B status
+                transmit_command("D", "P", "B")
+            Case 3
+                'Transmit Request Digital port C status
+                transmit_command("D", "P", "C")
+        End Select
+
+        'Analog channel select (c) and read (r) commands
+
+        If tx_step > 4 And tx_step < 16 And analog_mode = 1 And analog_channel < 6 Then
+            If analog_channel_set = 0 Then
+
+                'Skip channels that are not enabled, until an enabled channel is found or the value reaches 6
+                i = 0
+                ' Unchecked channels are skipped. If none remain, analog_channel reaches 6.
+                Do While analog_channel < 6 And i = 0
+                    If cbaPinAnalog(analog_channel).Checked = False Then
+                        analog_channel += 1
+                    Else
+                        i = 1
+                    End If
+                Loop
+
+                If analog_channel < 6 Then
+                    'Set selected Analog Channel
+                    transmit_command("A", pinName(analog_channel), "c")
+                    analog_channel_set = 1
+                Else
+                    ' Jumping to 90 ends the cycle: it is at least 10 and below 99, so dataUpdate
+                    ' resets tx_step to 0 and refreshes the pins.
+                    tx_step = 90
+                End If
+            Else
+                'Start reading selected Analog Channel (analog_channel)
+                analog_channel_set = 0
+                transmit_command("A", pinName(analog_channel), "r")
+
+                analog_channel = analog_channel + 1
+                If analog_channel > 5 Then tx_step = 90
+            End If
+
+        End If
+    End Sub
+
+
+End Class
