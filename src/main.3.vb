@@ -473,7 +473,7 @@ L0:
 
     End Sub
 
-    Private Sub transmit_step_old()
+    Private Sub transmit_step()
         Dim i As Short
 
         Select Case tx_step

@@ -122,6 +122,10 @@ Partial Public Class main
     ''' </summary>
     Private LabelVoltage(5) As System.Windows.Forms.Label
     Private PreviousScrollValue As Integer
+    ''' <summary>
+    ''' Hands the text read on the serial-port thread to dataUpdate on the UI thread.
+    ''' </summary>
+    Private Delegate Sub StringSubPointer(ByVal Buffer As String)
 
     ''' <summary>
     ''' Field initializers, including the unmanaged allocation, have already run by the time this
