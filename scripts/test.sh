@@ -2,5 +2,5 @@
 # Builds the program and runs its tests under Mono, on a virtual display.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all
+source scripts/mono-env.sh
 xvfb-run -a dotnet test tests/iCP12DAQ.Tests.vbproj "$@"

@@ -496,6 +496,22 @@ Err1:
     End Sub
 
     ''' <summary>
+    ''' Runs only while disconnected: keeps the list of the machine's serial ports current, and
+    ''' leaves what the user typed in the box.
+    ''' </summary>
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        Dim ports() As String = SerialPort.GetPortNames()
+        Dim listed(cboPort.Items.Count - 1) As Object
+        cboPort.Items.CopyTo(listed, 0)
+        If String.Join(vbTab, ports) <> String.Join(vbTab, listed) Then
+            Dim typed As String = cboPort.Text
+            cboPort.Items.Clear()
+            cboPort.Items.AddRange(ports)
+            cboPort.Text = typed
+        End If
+    End Sub
+
+    ''' <summary>
     ''' DataReceived runs on a serial-port thread, so the text is read there and handed to
     ''' dataUpdate on the UI thread without waiting. A reply may arrive split across several calls.
     ''' </summary>

@@ -1,0 +1,111 @@
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The module stand-in joined to a pseudo-terminal by socat, as the start command does; Log holds
+''' each command that it received.
+''' </summary>
+Public Class StandInPort
+    Implements IDisposable
+
+    Public ReadOnly Path As String = IO.Path.Combine(IO.Path.GetTempPath(), "ttyDAQ" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Inputs As String = Path & ".txt"
+    Public ReadOnly Log As New List(Of String)
+    Private ReadOnly socat As Process
+
+    Public Sub New(Optional ByVal model As String = "iCP12", Optional ByVal inputsText As String = "")
+        File.WriteAllText(Inputs, inputsText)
+        Dim standIn As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ModuleStandIn.exe")
+        Dim info As New ProcessStartInfo("socat", "PTY,link=" & Path & ",raw,echo=0 ""EXEC:mono " & standIn & " " & model & " " & Inputs & """")
+        info.UseShellExecute = False
+        info.RedirectStandardError = True
+        socat = Process.Start(info)
+        AddHandler socat.ErrorDataReceived, Sub(s, e)
+                                                 SyncLock Log
+                                                     If e.Data IsNot Nothing Then Log.Add(e.Data)
+                                                 End SyncLock
+                                             End Sub
+        socat.BeginErrorReadLine()
+        Dim until As Date = Now.AddSeconds(10)
+        Do Until File.Exists(Path) OrElse Now > until
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Public Function Received(ByVal command As String) As Boolean
+        SyncLock Log
+            Return Log.Contains(command)
+        End SyncLock
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not socat.HasExited Then socat.Kill()
+        socat.WaitForExit()
+        File.Delete(Inputs)
+    End Sub
+End Class
+
+Public Module UI
+
+    ''' <summary>Runs the window's messages until the condition holds; False if it never did.</summary>
+    Public Function Pump(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 5) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do
+            Application.DoEvents()
+            If condition() Then Return True
+            Thread.Sleep(5)
+        Loop While Now < until
+        Return False
+    End Function
+
+    ''' <summary>Runs the action, answering each message box that it opens; returns their texts.</summary>
+    Public Function Answering(ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim watcher As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler watcher.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms
+                                         If f.Text = "Error Message:" Then
+                                             texts.Add(String.Join(" ", MessageOf(f)))
+                                             f.Close()
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        watcher.Start()
+        action()
+        watcher.Stop()
+        Return texts
+    End Function
+
+    Private Function MessageOf(ByVal box As Form) As IEnumerable(Of String)
+        Dim found As New List(Of String)
+        For Each field In box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            If field.FieldType Is GetType(String) Then found.Add(CStr(field.GetValue(box)))
+        Next
+        Return found
+    End Function
+
+    ''' <summary>The main window, created and shown as the program does.</summary>
+    Public Function OpenMain() As iCP12_DAQ.main
+        Dim form As New iCP12_DAQ.main()
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>Types the port into the Port box and presses Connect.</summary>
+    Public Sub Connect(ByVal form As iCP12_DAQ.main, ByVal port As String)
+        form.cboPort.Text = port
+        form.cmdConnect.PerformClick()
+    End Sub
+
+    ''' <summary>Presses Disconnect when connected and hides the window, which stays open.</summary>
+    Public Sub Leave(ByVal form As iCP12_DAQ.main)
+        If form.SerialPort1.IsOpen Then form.cmdConnect.PerformClick()
+        form.Hide()
+    End Sub
+
+End Module
