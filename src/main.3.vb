@@ -425,6 +425,39 @@ L0:
     End Sub
 
 
+    ''' <summary>
+    ''' The sample clock: starts a scan cycle when none is running, stamping the time that
+    ''' StoreDataIntoFile writes first on the sample's line. A tick that finds the last cycle still
+    ''' running is counted as a Timer1 error.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If tx_step = 0 Then
+            start_time = Now
+            TimeNow = Format(start_time, "yyyy-MM-dd HH:mm:ss.fff") & vbTab
+            timer1_set = 2
+            tx_step = 1
+            transmit_step()
+        Else
+            My.Forms.Debug.b(2) += 1
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Sends the queued click commands between scan cycles and empties the queue. A tick that must
+    ''' wait for a running cycle is counted as a Timer3 error.
+    ''' </summary>
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
+        If countBuf = 0 Then Exit Sub
+        If tx_step <> 0 Then
+            My.Forms.Debug.b(3) += 1
+            Exit Sub
+        End If
+        For i As Short = 0 To countBuf - 1
+            transmit_command2(modeBuf(i), pinBuf(i), typeBuf(i))
+        Next
+        countBuf = 0
+    End Sub
+
     Private Sub cmdGrnLED_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrnLED.Click
         If cmdGrnLED.Text = "Off" Then
             cmdGrnLED.Text = "On"
@@ -473,6 +506,12 @@ L0:
 
     End Sub
 
+    ''' <summary>
+    ''' Sends the scan cycle's next request. Each call sends exactly one command, and its reply
+    ''' brings dataUpdate back here: tx_step 1 to 3 are the digital port requests, and from 4 on
+    ''' the checked analog channels are selected and read in turn, until the last read sets
+    ''' tx_step to 90.
+    ''' </summary>
     Private Sub transmit_step()
         Dim i As Short
 
@@ -483,24 +522,30 @@ L0:
 
                 'Transmit Request Digital port A status
                 If model = "iCM12" Then
-                    transmit_command("D", "P", "R")
-                    ' This model reports port A with a single "DPR" request. Adding 3 skips the
-                    ' port B and port C requests.
-                    tx_step = tx_step + 3
+                    transmit_command2("D", "P", "R")
+                    ' This model reports port A with a single "DPR" request. Adding 2 here and 1
+                    ' below skips the port B and port C requests.
+                    tx_step = tx_step + 2
                 Else
-                    transmit_command("D", "P", "A")
+                    transmit_command2("D", "P", "A")
                 End If
             Case 2
                 'Transmit Request Digital port B status
-                transmit_command("D", "P", "B")
+                transmit_command2("D", "P", "B")
             Case 3
                 'Transmit Request Digital port C status
-                transmit_command("D", "P", "C")
+                transmit_command2("D", "P", "C")
         End Select
+
+        ' Each digital request moves on one step, so the reply to the last one finds tx_step at 4.
+        If tx_step < 4 Then
+            tx_step = tx_step + 1
+            Exit Sub
+        End If
 
         'Analog channel select (c) and read (r) commands
 
-        If tx_step > 4 And tx_step < 16 And analog_mode = 1 And analog_channel < 6 Then
+        If tx_step > 3 And tx_step < 16 And analog_mode = 1 And analog_channel < 6 Then
             If analog_channel_set = 0 Then
 
                 'Skip channels that are not enabled, until an enabled channel is found or the value reaches 6
@@ -516,19 +561,26 @@ L0:
 
                 If analog_channel < 6 Then
                     'Set selected Analog Channel
-                    transmit_command("A", pinName(analog_channel), "c")
+                    transmit_command2("A", pinName(analog_channel), "c")
                     analog_channel_set = 1
                 Else
-                    ' Jumping to 90 ends the cycle: it is at least 10 and below 99, so dataUpdate
-                    ' resets tx_step to 0 and refreshes the pins.
-                    tx_step = 90
+                    ' The channels left were unchecked since the last read, so nothing is sent:
+                    ' the cycle is dropped and Timer1 starts the next one.
+                    tx_step = 0
+                    DPAset = 0
                 End If
             Else
                 'Start reading selected Analog Channel (analog_channel)
                 analog_channel_set = 0
-                transmit_command("A", pinName(analog_channel), "r")
+                transmit_command2("A", pinName(analog_channel), "r")
+                analogWait = 1
 
+                ' The read of the last checked channel sets tx_step to 90: it is at least 10 and
+                ' below 99, so its reply makes dataUpdate end the cycle.
                 analog_channel = analog_channel + 1
+                Do While analog_channel < 6 AndAlso cbaPinAnalog(analog_channel).Checked = False
+                    analog_channel += 1
+                Loop
                 If analog_channel > 5 Then tx_step = 90
             End If
 

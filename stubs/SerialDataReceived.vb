@@ -10,7 +10,11 @@ Partial Class main
     End Sub
 
     Private Sub monoDataReceived_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles monoDataReceived.Tick
-        If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then SerialPort1_DataReceived(SerialPort1, Nothing)
+        Try
+            If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then SerialPort1_DataReceived(SerialPort1, Nothing)
+        Catch ex As System.IO.IOException
+            ' A port whose other end is gone raises no event; the program's next write finds it.
+        End Try
     End Sub
 
 End Class
