@@ -45,11 +45,10 @@ Partial Public Class main
     Private tmpBuf(110) As Short
     ''' <summary>
     ''' Field initializers run in declaration order, so this line must stay below sg1Buf. Placed
-    ''' above it, sg1Buf would still be Nothing and reading its Length would throw. With a two-byte
-    ''' default char size this gives 2 * 111 = 222 bytes, the same size as one 111-element Short
-    ''' buffer.
+    ''' above it, sg1Buf would still be Nothing and reading its Length would throw. Two bytes a
+    ''' Short give 2 * 111 = 222 bytes, the size of one 111-element Short buffer.
     ''' </summary>
-    Private sz As Integer = Marshal.SystemDefaultCharSize * sg1Buf.Length
+    Private sz As Integer = Marshal.SizeOf(GetType(Short)) * sg1Buf.Length
     ''' <summary>
     ''' This is allocated once, when the form is constructed, and it depends on sz already being
     ''' set. The garbage collector never reclaims this unmanaged block. It stays allocated until
