@@ -507,6 +507,127 @@ L0:
     End Sub
 
     ''' <summary>
+    ''' One handler for the six analog checkboxes: analog_mode is 1 while any channel is checked,
+    ''' and only then are the Graph, Timer and Record Data groups usable. A checked channel's Type
+    ''' button reads "On", so that plot_graph draws it, and its Status button shows its voltage; an
+    ''' unchecked one returns to "Input".
+    ''' </summary>
+    Private Sub cbaPinAnalog_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbaA0.CheckedChanged, cbaA1.CheckedChanged, cbaA2.CheckedChanged, cbaA3.CheckedChanged, cbaA5.CheckedChanged, cbaB2.CheckedChanged
+        Dim i As Integer = Array.IndexOf(cbaPinAnalog, sender)
+        If i < 0 Then Exit Sub
+
+        cmdPinStatus(i).Enabled = False
+        If cbaPinAnalog(i).Checked Then
+            cmdPinType(i).Text = "On"
+        Else
+            cmdPinType(i).Text = "Input"
+        End If
+
+        analog_mode = 0
+        For pin As Integer = 0 To 5
+            If cbaPinAnalog(pin).Checked Then analog_mode = 1
+        Next
+        gbGraph.Enabled = analog_mode = 1
+        gbTimer.Enabled = analog_mode = 1
+        gbRecordData.Enabled = analog_mode = 1
+    End Sub
+
+    ''' <summary>
+    ''' Scale, and a click on any voltage label: the first click shows TextBox1 (the top of the
+    ''' plotted range, in volts) and TextBox2 (its bottom); the next click applies them.
+    ''' </summary>
+    Private Sub cmdScale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdScale.Click, LabelVolt0.Click, LabelVolt1.Click, LabelVolt2.Click, LabelVolt3.Click, LabelVolt4.Click, LabelVolt5.Click
+        If TextBox1.Visible = False Then
+            TextBox1.Text = DoubleMaxValue
+            TextBox2.Text = DoubleMinValue
+            TextBox1.Visible = True
+            TextBox2.Visible = True
+            Exit Sub
+        End If
+
+        ' plot_graph divides by the span, so the top must be above the bottom.
+        If Not IsNumeric(TextBox1.Text) OrElse Not IsNumeric(TextBox2.Text) OrElse CDbl(TextBox1.Text) <= CDbl(TextBox2.Text) Then
+            MsgBox("Invalid Value!", MsgBoxStyle.Critical, "Error Message:")
+            Exit Sub
+        End If
+        DoubleMaxValue = CDbl(TextBox1.Text)
+        DoubleMinValue = CDbl(TextBox2.Text)
+        MinMaxOffsetValue = DoubleMaxValue - DoubleMinValue
+        TextBox1.Visible = False
+        TextBox2.Visible = False
+
+        ' The bar can pan a range narrower than 0 to 5 V; each of its 100 steps is 0.05 V.
+        VSBGraph.Enabled = MinMaxOffsetValue < 5
+        If VSBGraph.Enabled Then
+            VSBGraph.LargeChange = Math.Max(1, CInt(MinMaxOffsetValue * 20))
+            VSBGraph.Value = Math.Min(100, Math.Max(0, CInt((5 - DoubleMaxValue) * 20)))
+            PreviousScrollValue = VSBGraph.Value
+        End If
+        show_scale()
+    End Sub
+
+    ''' <summary>
+    ''' Pans the plotted range up and down within 0 to 5 V, keeping its span.
+    ''' </summary>
+    Private Sub VSBGraph_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VSBGraph.Scroll
+        DoubleMaxValue = DoubleMaxValue + (PreviousScrollValue - e.NewValue) * 0.05
+        PreviousScrollValue = e.NewValue
+        DoubleMaxValue = Math.Min(5, Math.Max(MinMaxOffsetValue, DoubleMaxValue))
+        DoubleMinValue = DoubleMaxValue - MinMaxOffsetValue
+        show_scale()
+    End Sub
+
+    ' Relabels the voltage axis from the bottom of the plotted range to its top, and redraws.
+    Private Sub show_scale()
+        For i As Integer = 0 To 5
+            LabelVoltage(i).Text = Format(DoubleMinValue + i * MinMaxOffsetValue / 5, "0.00") & "V"
+        Next
+        plot_graph()
+    End Sub
+
+    ''' <summary>
+    ''' Start asks for a file, writes its header (a time column and the names of the pins chosen in
+    ''' the Record boxes) and lets StoreDataIntoFile append a line per sample; Stop ends it.
+    ''' </summary>
+    Private Sub btRecordData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRecordData.Click
+        If btRecordData.Text = "Start" Then
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+
+            FileHeader = "Time" & vbTab
+            For i As Integer = 0 To 12
+                RecordInputSelected(i) = inputcheck(i).Checked
+                inputcheck(i).Enabled = False
+                If RecordInputSelected(i) Then
+                    FileHeader = FileHeader & pinName(Array.IndexOf(cmdPinStatus, PinValue(i))) & vbTab
+                End If
+            Next
+            FileHeader = FileHeader & vbCrLf
+
+            SaveFilename = SaveFileDialog1.FileName
+            Dim myFile As New System.IO.StreamWriter(SaveFilename, False)
+            myFile.Write(FileHeader)
+            myFile.Close()
+
+            DataLength = 0
+            EnableSaveFile = True
+            SaveMode = 1
+            btRecordData.Text = "Stop"
+        Else
+            EnableSaveFile = False
+            SaveMode = 0
+            btRecordData.Text = "Start"
+            For i As Integer = 0 To 12
+                inputcheck(i).Enabled = True
+            Next
+        End If
+    End Sub
+
+    ' The logo opens the maker's site, named in the window's title, in the desktop's browser.
+    Private Sub picbox_logo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picbox_logo.Click
+        ShellOpen("http://www.daq-vendor.example")
+    End Sub
+
+    ''' <summary>
     ''' Sends the scan cycle's next request. Each call sends exactly one command, and its reply
     ''' brings dataUpdate back here: tx_step 1 to 3 are the digital port requests, and from 4 on
     ''' the checked analog channels are selected and read in turn, until the last read sets

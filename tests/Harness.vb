@@ -35,16 +35,31 @@ Public Class StandInPort
         Loop
     End Sub
 
+    Public Function Commands() As String()
+        SyncLock Log
+            Return Log.ToArray()
+        End SyncLock
+    End Function
+
     Public Function Received(ByVal command As String) As Boolean
         SyncLock Log
             Return Log.Contains(command)
         End SyncLock
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    ''' <summary>Ends the stand-in, as a module that is unplugged.</summary>
+    Public Sub GoAway()
         If Not socat.HasExited Then socat.Kill()
         socat.WaitForExit()
         File.Delete(Inputs)
+    End Sub
+
+    ''' <summary>Disconnects the windows left connected, so that no test waits on their messages, and ends the stand-in.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is iCP12_DAQ.main AndAlso CType(f, iCP12_DAQ.main).SerialPort1.IsOpen Then CType(f, iCP12_DAQ.main).cmdConnect.PerformClick()
+        Next
+        GoAway()
     End Sub
 End Class
 
@@ -80,10 +95,28 @@ Public Module UI
         Return texts
     End Function
 
+    ''' <summary>Runs the action, pressing the given button of each file dialog that it opens.</summary>
+    Public Sub Pressing(ByVal button As String, ByVal action As Action)
+        Dim watcher As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler watcher.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms
+                                         If f.Text = "Save As" Then
+                                             For Each c As Control In f.Controls
+                                                 If TypeOf c Is Button AndAlso c.Text = button Then CType(c, Button).PerformClick()
+                                             Next
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        watcher.Start()
+        action()
+        watcher.Stop()
+    End Sub
+
     Private Function MessageOf(ByVal box As Form) As IEnumerable(Of String)
         Dim found As New List(Of String)
-        For Each field In box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-            If field.FieldType Is GetType(String) Then found.Add(CStr(field.GetValue(box)))
+        For Each member In box.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            If member.FieldType Is GetType(String) Then found.Add(CStr(member.GetValue(box)))
         Next
         Return found
     End Function
@@ -94,6 +127,19 @@ Public Module UI
         form.Show()
         Application.DoEvents()
         Return form
+    End Function
+
+    ''' <summary>The main window, connected to the stand-in, its model's reply in.</summary>
+    Public Function Connected(ByVal standIn As StandInPort) As iCP12_DAQ.main
+        Dim form = OpenMain()
+        Connect(form, standIn.Path)
+        Assert.True(Pump(Function() form.gbPort.Enabled))
+        Return form
+    End Function
+
+    ''' <summary>A private field of the window, for what no control shows.</summary>
+    Public Function Field(ByVal form As iCP12_DAQ.main, ByVal name As String) As Reflection.FieldInfo
+        Return GetType(iCP12_DAQ.main).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
     End Function
 
     ''' <summary>Types the port into the Port box and presses Connect.</summary>

@@ -4,16 +4,7 @@ Imports System.Linq
 Public Class ScanCycleTests
 
     Private Shared Function Requests(ByVal standIn As StandInPort) As String()
-        SyncLock standIn.Log
-            Return standIn.Log.Where(Function(c) c.StartsWith("(DP")).ToArray()
-        End SyncLock
-    End Function
-
-    Private Shared Function Connected(ByVal standIn As StandInPort) As iCP12_DAQ.main
-        Dim form = OpenMain()
-        Connect(form, standIn.Path)
-        Assert.True(Pump(Function() form.gbPort.Enabled))
-        Return form
+        Return standIn.Commands().Where(Function(c) c.StartsWith("(DP")).ToArray()
     End Function
 
     <Fact>
@@ -108,7 +99,7 @@ Public Class ScanCycleTests
         Assert.True(Pump(Function() Requests(standIn).Length >= 3))
         ' The stand-in goes away between two cycles, once the reply to (DPC) is in.
         Pump(Function() False, 0.1)
-        standIn.Dispose()
+        standIn.GoAway()
         Dim messages = Answering(Sub() Pump(Function() form.cmdConnect.Text = "Connect", 5))
         Assert.Contains(messages, Function(m) m.Contains("Port " & standIn.Path & " is Disconnected"))
         Assert.False(form.gbPort.Enabled)
