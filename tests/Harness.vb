@@ -76,15 +76,13 @@ Public Module UI
         Return False
     End Function
 
-    ''' <summary>Runs the action, answering each message box that it opens; returns their texts.</summary>
-    Public Function Answering(ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
+    ''' <summary>Runs the action, handing each window with the title that it opens to answer.</summary>
+    Private Sub Watching(ByVal title As String, ByVal answer As Action(Of Form), ByVal action As Action)
         Dim watcher As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler watcher.Tick, Sub()
                                      For Each f As Form In Application.OpenForms
-                                         If f.Text = "Error Message:" Then
-                                             texts.Add(String.Join(" ", MessageOf(f)))
-                                             f.Close()
+                                         If f.Text = title Then
+                                             answer(f)
                                              Exit For
                                          End If
                                      Next
@@ -92,25 +90,25 @@ Public Module UI
         watcher.Start()
         action()
         watcher.Stop()
+    End Sub
+
+    ''' <summary>Runs the action, answering each message box that it opens; returns their texts.</summary>
+    Public Function Answering(ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Watching("Error Message:", Sub(box)
+                                       texts.Add(String.Join(" ", MessageOf(box)))
+                                       box.Close()
+                                   End Sub, action)
         Return texts
     End Function
 
     ''' <summary>Runs the action, pressing the given button of each file dialog that it opens.</summary>
     Public Sub Pressing(ByVal button As String, ByVal action As Action)
-        Dim watcher As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler watcher.Tick, Sub()
-                                     For Each f As Form In Application.OpenForms
-                                         If f.Text = "Save As" Then
-                                             For Each c As Control In f.Controls
-                                                 If TypeOf c Is Button AndAlso c.Text = button Then CType(c, Button).PerformClick()
-                                             Next
-                                             Exit For
-                                         End If
-                                     Next
-                                 End Sub
-        watcher.Start()
-        action()
-        watcher.Stop()
+        Watching("Save As", Sub(dialog)
+                                For Each c As Control In dialog.Controls
+                                    If TypeOf c Is Button AndAlso c.Text = button Then CType(c, Button).PerformClick()
+                                Next
+                            End Sub, action)
     End Sub
 
     Private Function MessageOf(ByVal box As Form) As IEnumerable(Of String)
