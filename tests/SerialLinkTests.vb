@@ -1,3 +1,5 @@
+Imports System.Linq
+
 Public Class SerialLinkTests
 
     <Fact>
@@ -16,6 +18,16 @@ Public Class SerialLinkTests
             Assert.False(form.gbPort.Enabled)
             Leave(form)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ThePortListFollowsTheMachineAndKeepsWhatWasTyped()
+        Dim form = OpenMain()
+        form.cboPort.Text = "/tmp/typed"
+        Assert.True(Pump(Function() form.cboPort.Items.Count = IO.Ports.SerialPort.GetPortNames().Length, 2.5))
+        Assert.Equal(IO.Ports.SerialPort.GetPortNames(), form.cboPort.Items.Cast(Of String)())
+        Assert.Equal("/tmp/typed", form.cboPort.Text)
+        Leave(form)
     End Sub
 
     <Fact>
