@@ -8,7 +8,7 @@ Public Class Debug
     Public a(4) As String
     Public b(4) As Double
 
-    Private WithEvents lblCounters As New Label With {.Dock = DockStyle.Fill}
+    Private lblCounters As New Label With {.Dock = DockStyle.Fill}
     Private WithEvents tmrRefresh As New Timer With {.Interval = 200}
 
     Public Sub New()

@@ -514,7 +514,6 @@ L0:
     ''' </summary>
     Private Sub cbaPinAnalog_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbaA0.CheckedChanged, cbaA1.CheckedChanged, cbaA2.CheckedChanged, cbaA3.CheckedChanged, cbaA5.CheckedChanged, cbaB2.CheckedChanged
         Dim i As Integer = Array.IndexOf(cbaPinAnalog, sender)
-        If i < 0 Then Exit Sub
 
         cmdPinStatus(i).Enabled = False
         If cbaPinAnalog(i).Checked Then

@@ -38,10 +38,7 @@ Public Class GraphTests
             Dim form = Connected(standIn)
             form.cbaA2.Checked = True
             form.cbaA5.Checked = True
-            Assert.True(Pump(Function() standIn.Commands().Count(Function(c) c = "(DPA)") >= 3))
-            Dim commands = standIn.Commands()
-            Dim first = Array.LastIndexOf(commands, "(DPA)", Array.LastIndexOf(commands, "(DPA)") - 1)
-            Assert.Equal({"(DPA)", "(DPB)", "(DPC)", "(AA2c)", "(AA2r)", "(AA5c)", "(AA5r)", "(DPA)"}, commands.Skip(first).Take(8))
+            Assert.Equal({"(DPA)", "(DPB)", "(DPC)", "(AA2c)", "(AA2r)", "(AA5c)", "(AA5r)", "(DPA)"}, standIn.FullCycle("(DPA)"))
             Leave(form)
         End Using
     End Sub
@@ -52,10 +49,7 @@ Public Class GraphTests
             Dim form = Connected(standIn)
             form.cbaA2.Checked = True
             Assert.True(Pump(Function() form.cmdStatusA2.Text = "4.00V"))
-            Assert.True(Pump(Function() standIn.Commands().Count(Function(c) c = "(DPR)") >= 3))
-            Dim commands = standIn.Commands()
-            Dim last = Array.LastIndexOf(commands, "(DPR)")
-            Assert.Equal({"(DPR)", "(AR2c)", "(AR2r)", "(DPR)"}, commands.Skip(Array.LastIndexOf(commands, "(DPR)", last - 1)).Take(4))
+            Assert.Equal({"(DPR)", "(AR2c)", "(AR2r)", "(DPR)"}, standIn.FullCycle("(DPR)"))
             Leave(form)
         End Using
     End Sub

@@ -1,4 +1,5 @@
 Imports System.Collections.Generic
+Imports System.Linq
 Imports System.IO
 Imports System.Threading
 
@@ -39,6 +40,15 @@ Public Class StandInPort
         SyncLock Log
             Return Log.ToArray()
         End SyncLock
+    End Function
+
+    ''' <summary>The commands of one whole scan cycle, from a start through the next start, once three have begun.</summary>
+    Public Function FullCycle(ByVal start As String) As String()
+        Assert.True(Pump(Function() Commands().Count(Function(c) c = start) >= 3))
+        Dim seen = Commands()
+        Dim last = Array.LastIndexOf(seen, start)
+        Dim first = Array.LastIndexOf(seen, start, last - 1)
+        Return seen.Skip(first).Take(last - first + 1).ToArray()
     End Function
 
     Public Function Received(ByVal command As String) As Boolean
