@@ -2,8 +2,10 @@ Imports System.IO
 
 Public Class RecordTests
 
+    ''' <summary>A file in a folder of its own: Mono's file dialog makes thumbnails of the images
+    ''' in its folder on another thread, and a Save pressed meanwhile can deadlock it.</summary>
     Private Shared Function NewFile() As String
-        Return Path.Combine(Path.GetTempPath(), "record" & Guid.NewGuid().ToString("N") & ".txt")
+        Return Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "record.txt")
     End Function
 
     Private Shared Function Recording(ByVal form As iCP12_DAQ.main, ByVal file As String) As iCP12_DAQ.main
@@ -39,7 +41,7 @@ Public Class RecordTests
             Assert.Equal(lines.Length, IO.File.ReadAllLines(file).Length)
             Leave(form)
         End Using
-        IO.File.Delete(file)
+        Directory.Delete(Path.GetDirectoryName(file), True)
     End Sub
 
     <Fact>
@@ -58,7 +60,7 @@ Public Class RecordTests
             Assert.EndsWith(vbTab & "2.00" & vbTab & "0" & vbTab, lines(1))
             Leave(form)
         End Using
-        IO.File.Delete(file)
+        Directory.Delete(Path.GetDirectoryName(file), True)
     End Sub
 
     <Fact>
@@ -76,10 +78,9 @@ Public Class RecordTests
             Assert.StartsWith("Time" & vbTab & "A1" & vbTab & vbCrLf, IO.File.ReadAllText(rolled))
             Assert.True(IO.File.ReadAllLines(file).Length >= 2)
             form.btRecordData.PerformClick()
-            IO.File.Delete(rolled)
             Leave(form)
         End Using
-        IO.File.Delete(file)
+        Directory.Delete(Path.GetDirectoryName(file), True)
     End Sub
 
 End Class
