@@ -17,6 +17,7 @@ Partial Public Class main
         Dim i As Short
         Dim BufStart As Integer = 1
         Dim BufEnd As Short = Len(Buffer)
+        Dim rest As String = ""
 
         For i = BufStart To BufEnd
             'Convert 1 byte to ASCII
@@ -37,6 +38,8 @@ Partial Public Class main
                     buf_cnt = buf_cnt + 1
                 End If
             End If
+            ' A packet that another one follows is handled before that one is read, by a further call.
+            If rx_set = 1 And InStr(i + 1, Buffer, "<") > 0 Then rest = Mid$(Buffer, i + 1) : Exit For
         Next i
 
         'Model report (connection check)
@@ -194,6 +197,7 @@ Partial Public Class main
                 End If
             End If
         End If
+        If rest <> "" Then dataUpdate(rest)
     End Sub
 
     'Update the current capture status of the pins inside the "pinStatus" buffer.
