@@ -348,7 +348,12 @@ Partial Public Class main
 
         Next
 
+        ' The graphics context, the pen and the bitmap that is no longer shown are released.
+        graphic.Dispose()
+        p.Dispose()
+        Dim previous As System.Drawing.Image = pictureBox1.Image
         pictureBox1.Image = image
+        If previous IsNot Nothing Then previous.Dispose()
         image = Nothing
         p = Nothing
     End Sub
@@ -456,6 +461,10 @@ Err:
             End If
 
         Else
+            ' The period is taken before the port opens, so a period that is not a number leaves
+            ' the link closed.
+            On Error GoTo Err2
+            Timer1.Interval = CDbl(txtPeriod.Text) * 100
             On Error GoTo Err1
             SerialPort1.PortName = cboPort.Text
             SerialPort1.ReadTimeout = 500
@@ -473,7 +482,6 @@ Err:
 
             cboPort.Enabled = False
             Timer2.Enabled = False
-            Timer1.Interval = CDbl(txtPeriod.Text) * 100
 
             My.Forms.Debug.b(0) = 0
             My.Forms.Debug.b(1) = 0
@@ -492,6 +500,11 @@ Err0:
 Err1:
         ' PortName is the one just assigned, so the message names the port the user picked.
         MsgBox("Port " + SerialPort1.PortName + " is unavailable", MsgBoxStyle.Critical, "Error Message:")
+        Exit Sub
+Err2:
+        ' The box gets back the period in force, since it cannot be edited while disconnected.
+        txtPeriod.Text = Timer1.Interval / 100
+        MsgBox("Invalid Value!", MsgBoxStyle.Critical, "Error Message:")
 
     End Sub
 
