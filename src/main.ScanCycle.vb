@@ -5,14 +5,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class main
     Inherits System.Windows.Forms.Form
 
-    'When enabled, the operation timing is shown in the Debug window.
-
-    'Buffer for storing command (to be sent to the connected device)
-
-    'Analog channel scanning state
-    ' analog_mode: 0 = Digital mode, 1 = Analog mode
-
-
     Public Sub dataUpdate(ByVal Buffer As String)
         Dim i As Short
         Dim BufStart As Integer = 1

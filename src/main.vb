@@ -26,6 +26,7 @@ Partial Public Class main
 
 #End Region
 
+    'When enabled, the operation timing is shown in the Debug window.
     Public debugMode As Boolean
     Private start_time As DateTime
     Private stop_time As DateTime
@@ -73,6 +74,7 @@ Partial Public Class main
     Private rx_set As Short
     Private c As Short
     Private tx_set As Short
+    'Buffer for storing command (to be sent to the connected device)
     Private modeBuf(10) As String
     Private pinBuf(10) As String
     Private typeBuf(10) As String
@@ -89,6 +91,8 @@ Partial Public Class main
     Private scaleWidth As Integer
     Private graphHeight As Double
     Private graphWidth As Double
+    'Analog channel scanning state
+    ' analog_mode: 0 = Digital mode, 1 = Analog mode
     Private analog_mode As Short
     Private analog_channel As Short
     Private analog_channel_set As Short
