@@ -177,7 +177,7 @@ Partial Public Class main
         current.Kill()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'model choice
         model = "iCP12" 'initial 12 IOs as input
 
