@@ -1,12 +1,13 @@
 ''' <summary>
-''' The Debug window: the main window keeps five counters here, their names in a and their values
-''' in b, and the window shows each name with its current value while it is open.
+''' The Debug window: the main window keeps five counters here, their names in counterNames and
+''' their values in counterValues, and the window shows each name with its current value while it
+''' is open.
 ''' </summary>
 Public Class Debug
     Inherits System.Windows.Forms.Form
 
-    Public a(4) As String
-    Public b(4) As Double
+    Public counterNames(4) As String
+    Public counterValues(4) As Double
 
     Private lblCounters As New Label With {.Dock = DockStyle.Fill}
     Private WithEvents tmrRefresh As New Timer With {.Interval = 200}
@@ -20,7 +21,7 @@ Public Class Debug
     Private Sub tmrRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrRefresh.Tick
         Dim lines As String = ""
         For i As Integer = 0 To 4
-            lines = lines & a(i) & ": " & b(i) & vbCrLf
+            lines = lines & counterNames(i) & ": " & counterValues(i) & vbCrLf
         Next
         lblCounters.Text = lines
     End Sub

@@ -180,8 +180,8 @@ Partial Public Class main
                             If debugMode = True Then
                                 stop_time = Now
                                 elapsed_time = stop_time.Subtract(start_time)
-                                My.Forms.Debug.b(0) = elapsed_time.TotalSeconds.ToString("0.000000")
-                                If My.Forms.Debug.b(1) < elapsed_time.TotalSeconds.ToString("0.000000") Then My.Forms.Debug.b(1) = elapsed_time.TotalSeconds.ToString("0.000000")
+                                My.Forms.Debug.counterValues(0) = elapsed_time.TotalSeconds.ToString("0.000000")
+                                If My.Forms.Debug.counterValues(1) < elapsed_time.TotalSeconds.ToString("0.000000") Then My.Forms.Debug.counterValues(1) = elapsed_time.TotalSeconds.ToString("0.000000")
                             End If
                             timer1_set = 0
                         End If
@@ -387,8 +387,8 @@ Partial Public Class main
         countBuf = countBuf + 1
 
         ' Debug entry 4 records the largest queue length seen.
-        If My.Forms.Debug.b(4) < countBuf And debugMode = True Then
-            My.Forms.Debug.b(4) = countBuf
+        If My.Forms.Debug.counterValues(4) < countBuf And debugMode = True Then
+            My.Forms.Debug.counterValues(4) = countBuf
         End If
     End Sub
 
@@ -434,7 +434,7 @@ L0:
             tx_step = 1
             transmit_step()
         Else
-            My.Forms.Debug.b(2) += 1
+            My.Forms.Debug.counterValues(2) += 1
         End If
     End Sub
 
@@ -445,7 +445,7 @@ L0:
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         If countBuf = 0 Then Exit Sub
         If tx_step <> 0 Then
-            My.Forms.Debug.b(3) += 1
+            My.Forms.Debug.counterValues(3) += 1
             Exit Sub
         End If
         For i As Short = 0 To countBuf - 1

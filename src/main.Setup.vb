@@ -232,12 +232,12 @@ Partial Public Class main
         LabelVoltage(4) = LabelVolt4
         LabelVoltage(5) = LabelVolt5
 
-        ' Names for the debug counters that are zeroed in b(0)..b(4) on connect.
-        My.Forms.Debug.a(0) = "Elapsed Time"
-        My.Forms.Debug.a(1) = "Elapsed Time (Max)"
-        My.Forms.Debug.a(2) = "Timer1 error"
-        My.Forms.Debug.a(3) = "Timer3 error"
-        My.Forms.Debug.a(4) = "Max Click"
+        ' Names for the debug counters that are zeroed in counterValues on connect.
+        My.Forms.Debug.counterNames(0) = "Elapsed Time"
+        My.Forms.Debug.counterNames(1) = "Elapsed Time (Max)"
+        My.Forms.Debug.counterNames(2) = "Timer1 error"
+        My.Forms.Debug.counterNames(3) = "Timer3 error"
+        My.Forms.Debug.counterNames(4) = "Max Click"
 
     End Sub
 
@@ -483,11 +483,11 @@ Err:
             cboPort.Enabled = False
             Timer2.Enabled = False
 
-            My.Forms.Debug.b(0) = 0
-            My.Forms.Debug.b(1) = 0
-            My.Forms.Debug.b(2) = 0
-            My.Forms.Debug.b(3) = 0
-            My.Forms.Debug.b(4) = 0
+            My.Forms.Debug.counterValues(0) = 0
+            My.Forms.Debug.counterValues(1) = 0
+            My.Forms.Debug.counterValues(2) = 0
+            My.Forms.Debug.counterValues(3) = 0
+            My.Forms.Debug.counterValues(4) = 0
 
             cmdConnect.Text = "Disconnect"
             SerialPort1.Write("(ZMD)")

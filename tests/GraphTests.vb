@@ -166,7 +166,7 @@ Public Class GraphTests
             Dim debug = iCP12_DAQ.My.MyProject.Forms.Debug
             Assert.True(debug.Visible)
             Assert.Equal("5", form.txtPeriod.Text)
-            Assert.True(Pump(Function() debug.b(0) > 0 AndAlso debug.Controls(0).Text.Contains("Elapsed Time: " & debug.b(0))))
+            Assert.True(Pump(Function() debug.counterValues(0) > 0 AndAlso debug.Controls(0).Text.Contains("Elapsed Time: " & debug.counterValues(0))))
             Assert.Contains("Timer1 error: ", debug.Controls(0).Text)
             debug.Close()
             Leave(form)
