@@ -297,7 +297,7 @@ Partial Public Class main
             If cmdPinType(i).Text = "Input" Then
                 cmdPinType(i).Text = "Output"
                 cmdPinStatus(i).Enabled = True
-                transmit_command("R", pinName(i), "o")
+                queue_command("R", pinName(i), "o")
                 ' A pin switched to Output is shown as Low.
                 cmdPinStatus(i).Text = "Low"
                 cmdPinStatus(i).BackColor = Color.Lime
@@ -305,7 +305,7 @@ Partial Public Class main
                 cmdPinType(i).Text = "Input"
                 ' The status shown for an Input pin is refreshed by the next pin_update.
                 cmdPinStatus(i).Enabled = False
-                transmit_command("R", pinName(i), "i")
+                queue_command("R", pinName(i), "i")
             ElseIf cmdPinType(i).Text = "Off" Then
                 cmdPinType(i).Text = "On"
             ElseIf cmdPinType(i).Text = "On" Then
@@ -315,13 +315,13 @@ Partial Public Class main
             If cmdPinType(i).Text = "Input" Then
                 cmdPinType(i).Text = "Output"
                 cmdPinStatus(i).Enabled = True
-                transmit_command("R", pinName(i), "o")
+                queue_command("R", pinName(i), "o")
                 cmdPinStatus(i).Text = "Low"
                 cmdPinStatus(i).BackColor = Color.Lime
             ElseIf cmdPinType(i).Text = "Output" Then
                 cmdPinType(i).Text = "Input"
                 cmdPinStatus(i).Enabled = False
-                transmit_command("R", pinName(i), "i")
+                queue_command("R", pinName(i), "i")
             End If
         End If
 
@@ -365,11 +365,11 @@ Partial Public Class main
         If cmdPinStatus(i).Text = "Low" Then
             cmdPinStatus(i).Text = "High"
             cmdPinStatus(i).BackColor = Color.Red
-            transmit_command("R", pinName(i), "1")
+            queue_command("R", pinName(i), "1")
         Else
             cmdPinStatus(i).Text = "Low"
             cmdPinStatus(i).BackColor = Color.Lime
-            transmit_command("R", pinName(i), "0")
+            queue_command("R", pinName(i), "0")
         End If
 
 
@@ -377,7 +377,7 @@ Partial Public Class main
 
 
     'Queue the command into buffer before transmitted to the data acquisiton module
-    Private Sub transmit_command(ByRef mode As String, ByRef pin As String, ByRef type As String)
+    Private Sub queue_command(ByRef mode As String, ByRef pin As String, ByRef type As String)
         ' Commands are only queued here. countBuf is the next free slot, and nothing here checks
         ' it against the buffer size.
         modeBuf(countBuf) = mode
@@ -392,7 +392,7 @@ Partial Public Class main
         End If
     End Sub
 
-    Private Sub transmit_command2(ByRef mode As String, ByRef pin As String, ByRef type As String)
+    Private Sub send_command(ByRef mode As String, ByRef pin As String, ByRef type As String)
         If SerialPort1.IsOpen = True Then
             On Error GoTo L0
             ' Frames the command in parentheses. For example, ("R", "B4", "1") sends "(RB41)".
@@ -449,7 +449,7 @@ L0:
             Exit Sub
         End If
         For i As Short = 0 To countBuf - 1
-            transmit_command2(modeBuf(i), pinBuf(i), typeBuf(i))
+            send_command(modeBuf(i), pinBuf(i), typeBuf(i))
         Next
         countBuf = 0
     End Sub
@@ -458,10 +458,10 @@ L0:
         If cmdGrnLED.Text = "Off" Then
             cmdGrnLED.Text = "On"
             ' The green LED is pin B4. The red LED, below, is B5.
-            transmit_command("R", "B4", "1")
+            queue_command("R", "B4", "1")
         Else
             cmdGrnLED.Text = "Off"
-            transmit_command("R", "B4", "0")
+            queue_command("R", "B4", "0")
         End If
 
     End Sub
@@ -469,10 +469,10 @@ L0:
     Private Sub cmdRedLED_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRedLED.Click
         If cmdRedLED.Text = "Off" Then
             cmdRedLED.Text = "On"
-            transmit_command("R", "B5", "1")
+            queue_command("R", "B5", "1")
         Else
             cmdRedLED.Text = "Off"
-            transmit_command("R", "B5", "0")
+            queue_command("R", "B5", "0")
         End If
     End Sub
 
@@ -638,19 +638,19 @@ L0:
 
                 'Transmit Request Digital port A status
                 If model = "iCM12" Then
-                    transmit_command2("D", "P", "R")
+                    send_command("D", "P", "R")
                     ' This model reports port A with a single "DPR" request. Adding 2 here and 1
                     ' below skips the port B and port C requests.
                     tx_step = tx_step + 2
                 Else
-                    transmit_command2("D", "P", "A")
+                    send_command("D", "P", "A")
                 End If
             Case 2
                 'Transmit Request Digital port B status
-                transmit_command2("D", "P", "B")
+                send_command("D", "P", "B")
             Case 3
                 'Transmit Request Digital port C status
-                transmit_command2("D", "P", "C")
+                send_command("D", "P", "C")
         End Select
 
         ' Each digital request moves on one step, so the reply to the last one finds tx_step at 4.
@@ -677,7 +677,7 @@ L0:
 
                 If analog_channel < 6 Then
                     'Set selected Analog Channel
-                    transmit_command2("A", pinName(analog_channel), "c")
+                    send_command("A", pinName(analog_channel), "c")
                     analog_channel_set = 1
                 Else
                     ' The channels left were unchecked since the last read, so nothing is sent:
@@ -688,7 +688,7 @@ L0:
             Else
                 'Start reading selected Analog Channel (analog_channel)
                 analog_channel_set = 0
-                transmit_command2("A", pinName(analog_channel), "r")
+                send_command("A", pinName(analog_channel), "r")
                 analogWait = 1
 
                 ' The read of the last checked channel sets tx_step to 90: it is at least 10 and
