@@ -282,53 +282,52 @@ Partial Public Class main
         '-------------------draw curve----------------------------------
         p.Width = 2
         p.DashStyle = Drawing2D.DashStyle.Solid
-        For tempSwitchNum As Integer = 0 To 5
+        For channel As Integer = 0 To 5
             ' Only channels 0..5 whose type button reads "On" are drawn.
-            If cmdPinType(tempSwitchNum).Text = "On" Then
+            If cmdPinType(channel).Text = "On" Then
                 'to draw graph
                 For sg_run As Integer = 0 To 99
                     x1 = sg_run
-                    x1_tmp = sg_run + 1
-                    Select Case tempSwitchNum
+                    x2 = sg_run + 1
+                    Select Case channel
                         Case 0
                             y1 = sg1Buf(sg_run)
-                            y1_tmp = sg1Buf(sg_run + 1)
+                            y2 = sg1Buf(sg_run + 1)
                         Case 1
                             y1 = sg2Buf(sg_run)
-                            y1_tmp = sg2Buf(sg_run + 1)
+                            y2 = sg2Buf(sg_run + 1)
                         Case 2
                             y1 = sg3Buf(sg_run)
-                            y1_tmp = sg3Buf(sg_run + 1)
+                            y2 = sg3Buf(sg_run + 1)
                         Case 3
                             y1 = sg4Buf(sg_run)
-                            y1_tmp = sg4Buf(sg_run + 1)
+                            y2 = sg4Buf(sg_run + 1)
                         Case 4
                             y1 = sg5Buf(sg_run)
-                            y1_tmp = sg5Buf(sg_run + 1)
+                            y2 = sg5Buf(sg_run + 1)
                         Case 5
                             y1 = sg6Buf(sg_run)
-                            y1_tmp = sg6Buf(sg_run + 1)
+                            y2 = sg6Buf(sg_run + 1)
                     End Select
 
                     ' Buffers hold 1024 minus the 10-bit reading, so 1024 plots as 0 V and 0 as 5
                     ' V. Example: 512 gives (1024 - 512) / 1024 * 5 = 2.5 V.
-                    Dim fvPoint_x As Double = ((1024 - y1) / 1024 * 5)
-                    Dim fvPoint_y As Double = ((1024 - y1_tmp) / 1024 * 5)
+                    Dim volt1 As Double = ((1024 - y1) / 1024 * 5)
+                    Dim volt2 As Double = ((1024 - y2) / 1024 * 5)
 
                     ' Scales the voltage to the DoubleMinValue..DoubleMaxValue window, so values
                     ' outside it are drawn beyond the picture edge.
-                    Dim fv_x As Double = (fvPoint_x - DoubleMinValue) / (DoubleMaxValue - DoubleMinValue)
-                    Dim fv_y As Double = (fvPoint_y - DoubleMinValue) / (DoubleMaxValue - DoubleMinValue)
+                    Dim level1 As Double = (volt1 - DoubleMinValue) / (DoubleMaxValue - DoubleMinValue)
+                    Dim level2 As Double = (volt2 - DoubleMinValue) / (DoubleMaxValue - DoubleMinValue)
 
-                    Dim rPoint_x As Integer = (x1 * graphWidth)
-                    Dim rPoint_y As Integer = (x1_tmp * graphWidth)
+                    Dim column1 As Integer = (x1 * graphWidth)
+                    Dim column2 As Integer = (x2 * graphWidth)
 
-                    ' Despite the names, dPoint_x and dPoint_y are the pixel rows of the segment's
-                    ' two ends, and rPoint_x and rPoint_y are its two columns. Example: 2.5 V on
-                    ' the 0 to 5 V range with a 200 px box gives row 100.
-                    Dim dPoint_x As Integer = ((1 - fv_x) * pictureBox1.Height)
-                    Dim dPoint_y As Integer = ((1 - fv_y) * pictureBox1.Height)
-                    Select Case tempSwitchNum
+                    ' The pixel rows of the segment's two ends. Example: 2.5 V on the 0 to 5 V
+                    ' range with a 200 px box gives row 100.
+                    Dim row1 As Integer = ((1 - level1) * pictureBox1.Height)
+                    Dim row2 As Integer = ((1 - level2) * pictureBox1.Height)
+                    Select Case channel
                         Case 0
                             p.Color = Color.Red
                         Case 1
@@ -342,7 +341,7 @@ Partial Public Class main
                         Case 5
                             p.Color = Color.Magenta
                     End Select
-                    graphic.DrawLine(p, rPoint_x, dPoint_x, rPoint_y, dPoint_y)
+                    graphic.DrawLine(p, column1, row1, column2, row2)
                 Next
             End If
 

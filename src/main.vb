@@ -85,8 +85,8 @@ Partial Public Class main
     Private sgBuf(10, 110) As Short
     Private x1 As Short
     Private y1 As Short
-    Private x1_tmp As Short
-    Private y1_tmp As Short
+    Private x2 As Short
+    Private y2 As Short
     Private scaleHeight As Integer
     Private scaleWidth As Integer
     Private graphHeight As Double
