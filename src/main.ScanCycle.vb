@@ -7,11 +7,9 @@ Partial Public Class main
 
     Public Sub dataUpdate(ByVal Buffer As String)
         Dim i As Short
-        Dim BufStart As Integer = 1
-        Dim BufEnd As Short = Len(Buffer)
         Dim rest As String = ""
 
-        For i = BufStart To BufEnd
+        For i = 1 To Len(Buffer)
             'Convert 1 byte to ASCII
             c = Asc(Mid$(Buffer, i, 1))
 

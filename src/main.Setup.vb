@@ -172,9 +172,8 @@ Partial Public Class main
             If SerialPort1.IsOpen Then SerialPort1.Close()
         Catch ex As Exception
         End Try
-        Dim current As Process = Process.GetCurrentProcess
         ' Kill ends the process at once, so nothing after this handler runs.
-        current.Kill()
+        Process.GetCurrentProcess.Kill()
     End Sub
 
     Private Sub main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
